@@ -15,6 +15,7 @@ Public Class Form1
         frm_outputFormat.Items.Add("Png")
         frm_outputFormat.Items.Add("Tiff")
         frm_outputFormat.Items.Add("Bmp")
+        frm_colorSample.BackColor = backgroundColor
         ' The format list is filled before the check, because the check can block here in a modal
         ' Register dialog.
         Me.RunRegisteredCheck()
@@ -52,6 +53,17 @@ Public Class Form1
             frm_destinationDir.Text = outputDirDialog.SelectedPath
         End If
 
+    End Sub
+
+    Private Sub frm_colorSample_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles frm_colorSample.Click
+        If backColorDialog Is Nothing Then
+            backColorDialog = New System.Windows.Forms.ColorDialog
+            backColorDialog.Color = backgroundColor
+        End If
+        If backColorDialog.ShowDialog() = DialogResult.OK Then
+            backgroundColor = backColorDialog.Color
+            frm_colorSample.BackColor = backgroundColor
+        End If
     End Sub
 
     Private Sub btn_startResizing_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_startResizing.Click
@@ -109,19 +121,19 @@ Public Class Form1
                 ' The name keeps only the source base name. Two sources with the same base name
                 ' from different folders write to the same file, and the later one replaces the
                 ' earlier.
-                outFileName = outputPath & "\" & Path.GetFileNameWithoutExtension(FileName) & ".jpg"
+                outFileName = Path.Combine(outputPath, Path.GetFileNameWithoutExtension(FileName) & ".jpg")
             End If
             If frm_outputFormat.Text = "Gif" Then
-                outFileName = outputPath & "\" & Path.GetFileNameWithoutExtension(FileName) & ".gif"
+                outFileName = Path.Combine(outputPath, Path.GetFileNameWithoutExtension(FileName) & ".gif")
             End If
             If frm_outputFormat.Text = "Bmp" Then
-                outFileName = outputPath & "\" & Path.GetFileNameWithoutExtension(FileName) & ".bmp"
+                outFileName = Path.Combine(outputPath, Path.GetFileNameWithoutExtension(FileName) & ".bmp")
             End If
             If frm_outputFormat.Text = "Png" Then
-                outFileName = outputPath & "\" & Path.GetFileNameWithoutExtension(FileName) & ".png"
+                outFileName = Path.Combine(outputPath, Path.GetFileNameWithoutExtension(FileName) & ".png")
             End If
             If frm_outputFormat.Text = "Tiff" Then
-                outFileName = outputPath & "\" & Path.GetFileNameWithoutExtension(FileName) & ".tiff"
+                outFileName = Path.Combine(outputPath, Path.GetFileNameWithoutExtension(FileName) & ".tiff")
             End If
             lbl_statusMessage.Text = "Saving: " & outFileName
 
@@ -170,7 +182,8 @@ Public Class Form1
 
         Using g As Graphics = Graphics.FromImage(dest)
             Dim backBrush As New SolidBrush(backgroundColor)
-            g.FillRectangle(backBrush, destRect)
+            ' The whole destination is filled, since destRect may still hold the last picture's offset.
+            g.FillRectangle(backBrush, 0, 0, dest.Width, dest.Height)
             ' srcRect keeps X and Y at 0, so the whole source is always drawn.
             srcRect.Width = src.Width
             srcRect.Height = src.Height
@@ -310,6 +323,8 @@ Public Class Form1
 
         ElseIf stSerial = nameLength & "-" & code2Multi & "-" & codeSum & "-" & serialResult Then
             Register.Hide()
+            ' Mono leaves this form disabled when the modal Register is hidden rather than closed.
+            Me.Enabled = True
             ' Storing an empty trial value leaves no step of the chain matching on later launches.
             SaveSetting(Application.ProductName, "Config", "trialSerial", "") ' Stop trial version
 

@@ -4,8 +4,9 @@ Public Class Register
     ''' Closing this form also closes Form1, so dismissing it ends the whole app.
     ''' </summary>
     Private Sub Register_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        'If we close the register form then close down the whole app
-        Form1.Close()
+        'If we close the register form then close down the whole app. Form1.Close() is ignored
+        ' under Mono while this modal form is still active, Application.Exit() ends it on both.
+        Application.Exit()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -39,6 +40,8 @@ Public Class Register
         MsgBox("Trial Started, you have 5 times to use this program for free.")
         ' Hide rather than Close, because closing would trigger FormClosed and shut down Form1.
         Me.Hide()
+        ' Mono enables the forms that ShowDialog disabled only when the dialog closes.
+        Form1.Enabled = True
 
     End Sub
 
