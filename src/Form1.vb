@@ -87,13 +87,24 @@ Public Class Form1
             Exit Sub
 
         End If
+        ' Only the five names added in Form1_Load give a file name and a save below.
+        If frm_outputFormat.Items.IndexOf(frm_outputFormat.Text) < 0 Then
+            lbl_statusMessage.Text = "No output format selected"
+            Exit Sub
+        End If
         lbl_statusMessage.Text = "Number of images selected: " & numFiles.ToString
         Dim currFileNum As Integer = 0
         ' A single bitmap is reused for every file, so scaleBitmap must repaint the background
         ' each time or parts of the previous image would remain. Width and height come straight
-        ' from the text boxes, and text CInt cannot convert raises an exception here, before any
+        ' from the text boxes; text CInt cannot convert, or a size below 1, stops here, before any
         ' file is read.
-        Dim destBitmap As New Bitmap(CInt(frm_resizeToWidth.Text), CInt(frm_resizeToHeight.Text))
+        Dim destBitmap As Bitmap
+        Try
+            destBitmap = New Bitmap(CInt(frm_resizeToWidth.Text), CInt(frm_resizeToHeight.Text))
+        Catch
+            lbl_statusMessage.Text = "Width and height must be whole numbers above 0"
+            Exit Sub
+        End Try
         Dim outFileName As String
         Dim img As Bitmap
 
@@ -115,6 +126,7 @@ Public Class Form1
             scaleBitmap(destBitmap, img)
             frm_previewBox.Image = destBitmap
             frm_previewBox.Update()
+            img.Dispose()
 
             ' Source Path\Bob.xxx -> Destination Path\Bob.jpg
             If frm_outputFormat.Text = "Jpeg" Then
@@ -184,6 +196,7 @@ Public Class Form1
             Dim backBrush As New SolidBrush(backgroundColor)
             ' The whole destination is filled, since destRect may still hold the last picture's offset.
             g.FillRectangle(backBrush, 0, 0, dest.Width, dest.Height)
+            backBrush.Dispose()
             ' srcRect keeps X and Y at 0, so the whole source is always drawn.
             srcRect.Width = src.Width
             srcRect.Height = src.Height

@@ -87,7 +87,7 @@ Public Class ResizeTests
     End Sub
 
     <Fact>
-    Sub StartResizingWithNoImagesOrNoFolderSaysWhatIsMissing()
+    Sub StartResizingWithNoImagesFolderFormatOrSizeSavesNothingAndSaysWhatIsMissing()
         Dim main As Global.ResizeIt.Form1 = MainFormWithTrial()
         main.btn_startResizing.PerformClick()
         Assert.Equal("No images have been selected", main.lbl_statusMessage.Text)
@@ -95,6 +95,15 @@ Public Class ResizeTests
         Answering(AddressOf main.frm_selectImageFiles.PerformClick, Function(box) box IsNot Nothing AndAlso Press(box, "Cancel"))
         main.btn_startResizing.PerformClick()
         Assert.Equal("No folder selected for saving images to", main.lbl_statusMessage.Text)
+
+        main.frm_outputFormat.Text = ""
+        Resize(main, wide)
+        Assert.Equal("No output format selected", main.lbl_statusMessage.Text)
+        main.frm_outputFormat.Text = "Png"
+        main.frm_resizeToWidth.Text = ""
+        Resize(main, wide)
+        Assert.Equal("Width and height must be whole numbers above 0", main.lbl_statusMessage.Text)
+        Assert.Empty(Directory.GetFiles(output))
     End Sub
 
 End Class
