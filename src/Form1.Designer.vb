@@ -24,7 +24,7 @@ Partial Class Form1
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form1))
         Me.Label8 = New System.Windows.Forms.Label
-        Me.Label6 = New System.Windows.Forms.Label
+        Me.lbl_about = New System.Windows.Forms.Label
         Me.lbl_statusMessage = New System.Windows.Forms.Label
         Me.btn_startResizing = New System.Windows.Forms.Button
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
@@ -62,14 +62,14 @@ Partial Class Form1
         Me.Label8.TabIndex = 34
         Me.Label8.Text = "Processing bar"
         '
-        'Label6
+        'lbl_about
         '
-        Me.Label6.AutoSize = True
-        Me.Label6.Location = New System.Drawing.Point(358, 9)
-        Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(35, 13)
-        Me.Label6.TabIndex = 33
-        Me.Label6.Text = "About"
+        Me.lbl_about.AutoSize = True
+        Me.lbl_about.Location = New System.Drawing.Point(358, 9)
+        Me.lbl_about.Name = "lbl_about"
+        Me.lbl_about.Size = New System.Drawing.Size(35, 13)
+        Me.lbl_about.TabIndex = 33
+        Me.lbl_about.Text = "About"
         '
         'lbl_statusMessage
         '
@@ -288,7 +288,7 @@ Partial Class Form1
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(409, 451)
         Me.Controls.Add(Me.Label8)
-        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.lbl_about)
         Me.Controls.Add(Me.lbl_statusMessage)
         Me.Controls.Add(Me.btn_startResizing)
         Me.Controls.Add(Me.GroupBox2)
@@ -309,7 +309,7 @@ Partial Class Form1
 
     End Sub
     Private WithEvents Label8 As System.Windows.Forms.Label
-    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents lbl_about As System.Windows.Forms.Label
     Friend WithEvents lbl_statusMessage As System.Windows.Forms.Label
     Friend WithEvents btn_startResizing As System.Windows.Forms.Button
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox

@@ -33,8 +33,7 @@ Public Class Form1
         End If
 
         sourceFilesDialog.ShowDialog()
-        Dim FileCount As Integer = sourceFilesDialog.FileNames.Length
-        frm_imageList.Text = "Number of images selected: " & FileCount.ToString
+        frm_imageList.Text = "Number of images selected: " & sourceFilesDialog.FileNames.Length.ToString
 
     End Sub
 
@@ -201,8 +200,6 @@ Public Class Form1
             srcRect.Width = src.Width
             srcRect.Height = src.Height
 
-            Dim scaleX As Single
-            Dim scaleY As Single
             Dim srcAspect As Single
             Dim destAspect As Single
 
@@ -230,7 +227,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Label6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label6.Click
+    Private Sub lbl_about_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbl_about.Click
         AboutBox.ShowDialog()
     End Sub
 

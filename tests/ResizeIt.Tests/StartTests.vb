@@ -46,7 +46,7 @@ Public Class StartTests
     Sub AboutLabelOpensTheAboutBoxWithTheProductName()
         Dim main As Global.ResizeIt.Form1 = MainFormWithTrial()
         Dim about As Global.ResizeIt.AboutBox = Nothing
-        Answering(Sub() Click(main.Label6),
+        Answering(Sub() Click(main.lbl_about),
                   Function(box)
                       about = TryCast(box, Global.ResizeIt.AboutBox)
                       Return about IsNot Nothing AndAlso Press(box, "OK")
